@@ -35,7 +35,7 @@ Partial Public Class App
         Try
             Dim errorMsg As String = e.ExceptionObject.Message + e.ExceptionObject.StackTrace
             ' Keep the message inside one JavaScript string literal.
-            errorMsg = errorMsg.Replace(""""c, "'"c).Replace(vbCrLf, "\n")
+            errorMsg = errorMsg.Replace(""""c, "'"c).Replace(Environment.NewLine, "\n")
 
             System.Windows.Browser.HtmlPage.Window.Eval("throw new Error(""Unhandled Error in Silverlight Application " + errorMsg + """);")
         Catch
